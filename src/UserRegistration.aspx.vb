@@ -1,0 +1,10 @@
+Imports System.Data.OleDb
+
+Partial Public Class WebForm4
+    Inherits System.Web.UI.Page
+
+    Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+
+    End Sub
+
+End Class

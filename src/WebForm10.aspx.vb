@@ -1,0 +1,11 @@
+''' <summary>
+''' Page holding PasswordRecovery1 and ChangePassword1; Page_Load adds no handling of its own.
+''' </summary>
+Public Class WebForm10
+    Inherits System.Web.UI.Page
+
+    Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+
+    End Sub
+
+End Class

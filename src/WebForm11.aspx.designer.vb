@@ -1,0 +1,2 @@
+Partial Public Class WebForm11
+End Class

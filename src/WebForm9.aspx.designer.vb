@@ -1,0 +1,2 @@
+Partial Public Class WebForm9
+End Class

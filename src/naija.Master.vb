@@ -1,0 +1,4 @@
+Partial Public Class naija
+    Inherits System.Web.UI.MasterPage
+
+End Class
