@@ -4,3 +4,5 @@ CREATE TABLE UsersUpload (
     Category TEXT, Style TEXT, Gender TEXT, Ethnic TEXT, Description TEXT,
     TodayDate TEXT, PicTitle TEXT, ProfileImage TEXT, UserName TEXT
 );
+CREATE TABLE Categories (ID INTEGER PRIMARY KEY AUTOINCREMENT, CategoryName TEXT NOT NULL);
+INSERT INTO Categories (CategoryName) VALUES ('Wedding'), ('Casual'), ('Ceremonial'), ('Office');

@@ -33,12 +33,14 @@ Public Class Browser
                 form.Add(New StringContent(fields(i + 1)), name)
             End If
         Next
-        Dim action As String = Regex.Match(page, "WebForm_PostBackOptions\(""[^""]*" & Regex.Escape(fields(fields.Length - 2)) & """,[^)]*""([^""]+\.aspx)""").Groups(1).Value
+        Dim action As String = Regex.Match(page, "WebForm_DoPostback\(&quot;[^&]*\$" & Regex.Escape(fields(fields.Length - 2)) &
+                                           "&quot;,&quot;[^&]*&quot;,&quot;([^&]+)&quot;").Groups(1).Value
         Return Read(Client.PostAsync(If(action = "", url, action), form).Result)
     End Function
 
     Private Function Read(ByVal response As HttpResponseMessage) As String
         LastUrl = response.RequestMessage.RequestUri.ToString()
+        response.EnsureSuccessStatusCode()
         Return response.Content.ReadAsStringAsync().Result
     End Function
 

@@ -1,0 +1,1 @@
+<%@ Page Title="WebForm9" MasterPageFile="~/naija.Master" AutoEventWireup="false" Inherits="WebApplication11.WebForm9" %>
