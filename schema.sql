@@ -6,3 +6,13 @@ CREATE TABLE UsersUpload (
 );
 CREATE TABLE Categories (ID INTEGER PRIMARY KEY AUTOINCREMENT, CategoryName TEXT NOT NULL);
 INSERT INTO Categories (CategoryName) VALUES ('Wedding'), ('Casual'), ('Ceremonial'), ('Office');
+-- Accounts, as Mono's SqliteMembershipProvider reads and writes them.
+CREATE TABLE Users (
+    pId UNIQUEIDENTIFIER PRIMARY KEY, Username TEXT NOT NULL, ApplicationName TEXT NOT NULL,
+    Email TEXT, Comment TEXT, Password TEXT NOT NULL, PasswordQuestion TEXT, PasswordAnswer TEXT,
+    IsApproved BOOLEAN DEFAULT 1, IsLockedOut BOOLEAN DEFAULT 0, CreationDate DATETIME,
+    LastActivityDate DATETIME, LastLoginDate DATETIME, LastPasswordChangedDate DATETIME,
+    LastLockedOutDate DATETIME, FailedPasswordAttemptCount INTEGER DEFAULT 0,
+    FailedPasswordAttemptWindowStart DATETIME, FailedPasswordAnswerAttemptCount INTEGER DEFAULT 0,
+    FailedPasswordAnswerAttemptWindowStart DATETIME, UNIQUE (Username, ApplicationName)
+);

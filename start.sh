@@ -35,7 +35,7 @@ http {
 CONF
 trap 'kill $(jobs -p) 2>/dev/null' EXIT
 trap 'exit 0' INT TERM
-[ -z "$SMTP_PORT" ] || /usr/bin/python3 -m aiosmtpd -n -l "127.0.0.1:$SMTP_PORT" > "$RUN/mail.log" 2>&1 &
+/usr/bin/python3 -m aiosmtpd -n -l "127.0.0.1:$SMTP_PORT" > "$RUN/mail.log" 2>&1 &
 fastcgi-mono-server4 /applications=/:"$SITE" /socket=tcp:127.0.0.1:$((PORT + 1)) > "$RUN/mono.log" 2>&1 &
 nginx -c "$RUN/nginx.conf" -p "$RUN" &
 echo "Site running at http://127.0.0.1:$PORT/StyleDetails.aspx (Ctrl-C stops it)"

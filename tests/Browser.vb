@@ -9,6 +9,7 @@ Imports System.Text.RegularExpressions
 Public Class Browser
     Private ReadOnly Client As HttpClient
     Public LastUrl As String
+    Public LastPage As String
 
     Public Sub New(ByVal baseUrl As String)
         Client = New HttpClient(New HttpClientHandler With {.CookieContainer = New CookieContainer()}) With {.BaseAddress = New Uri(baseUrl)}
@@ -40,8 +41,9 @@ Public Class Browser
 
     Private Function Read(ByVal response As HttpResponseMessage) As String
         LastUrl = response.RequestMessage.RequestUri.ToString()
-        response.EnsureSuccessStatusCode()
-        Return response.Content.ReadAsStringAsync().Result
+        LastPage = response.Content.ReadAsStringAsync().Result
+        If Not response.IsSuccessStatusCode Then Throw New HttpRequestException(Regex.Match(LastPage, "exceptionMessage"">([^<]*)").Groups(1).Value)
+        Return LastPage
     End Function
 
     Private Shared Function Attribute(ByVal tag As String, ByVal name As String) As String
