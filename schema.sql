@@ -16,3 +16,9 @@ CREATE TABLE Users (
     FailedPasswordAttemptWindowStart DATETIME, FailedPasswordAnswerAttemptCount INTEGER DEFAULT 0,
     FailedPasswordAnswerAttemptWindowStart DATETIME, UNIQUE (Username, ApplicationName)
 );
+CREATE TABLE Styles (ID INTEGER PRIMARY KEY AUTOINCREMENT, StyleName TEXT NOT NULL);
+INSERT INTO Styles (StyleName) VALUES ('Agbada'), ('Buba and Sokoto'), ('Iro and Buba'), ('Gele'), ('Kaftan'), ('Isiagu');
+CREATE TABLE Genders (ID INTEGER PRIMARY KEY AUTOINCREMENT, GenderName TEXT NOT NULL);
+INSERT INTO Genders (GenderName) VALUES ('Female'), ('Male');
+CREATE TABLE EthnicGroups (ID INTEGER PRIMARY KEY AUTOINCREMENT, EthnicName TEXT NOT NULL);
+INSERT INTO EthnicGroups (EthnicName) VALUES ('Yoruba'), ('Igbo'), ('Hausa'), ('Edo'), ('Efik'), ('Ijaw');
