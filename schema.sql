@@ -22,3 +22,7 @@ CREATE TABLE Genders (ID INTEGER PRIMARY KEY AUTOINCREMENT, GenderName TEXT NOT 
 INSERT INTO Genders (GenderName) VALUES ('Female'), ('Male');
 CREATE TABLE EthnicGroups (ID INTEGER PRIMARY KEY AUTOINCREMENT, EthnicName TEXT NOT NULL);
 INSERT INTO EthnicGroups (EthnicName) VALUES ('Yoruba'), ('Igbo'), ('Hausa'), ('Edo'), ('Efik'), ('Ijaw');
+CREATE TABLE Profiles (
+    ID INTEGER PRIMARY KEY AUTOINCREMENT, FirstName TEXT, LastName TEXT, Gender TEXT,
+    CompanyName TEXT, Location TEXT, ProfileImage TEXT, UserName TEXT
+);

@@ -7,4 +7,28 @@ Partial Public Class WebForm4
 
     End Sub
 
+    Protected Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
+        If PictureUpload.HasFile Then
+            Dim fileName1 As String = Guid.NewGuid().ToString("N") & "_" & System.IO.Path.GetFileName(PictureUpload.FileName)
+            PictureUpload.SaveAs(System.IO.Path.Combine(Request.MapPath("."), "UsersStyles", fileName1))
+
+            Dim myConnection1 As New OleDbConnection(System.Configuration.ConfigurationManager.ConnectionStrings("mobilestandardsdb").ConnectionString)
+            Dim myCommand1 As New OleDbCommand("INSERT INTO Profiles (FirstName, LastName, Gender, CompanyName, Location, ProfileImage, UserName) " _
+                & "VALUES (@FirstName, @LastName, @Gender, @CompanyName, @Location, @ProfileImage, @UserName)", myConnection1)
+            myCommand1.Parameters.AddWithValue("@FirstName", FirstN.Text)
+            myCommand1.Parameters.AddWithValue("@LastName", LastN.Text)
+            myCommand1.Parameters.AddWithValue("@Gender", Gender.SelectedValue)
+            myCommand1.Parameters.AddWithValue("@CompanyName", CompName.Text)
+            myCommand1.Parameters.AddWithValue("@Location", Location.Text)
+            myCommand1.Parameters.AddWithValue("@ProfileImage", "UsersStyles/" & fileName1)
+            myCommand1.Parameters.AddWithValue("@UserName", User.Identity.Name)
+            myConnection1.Open()
+            myCommand1.ExecuteNonQuery()
+            myConnection1.Close()
+
+            Image1.ImageUrl = "UsersStyles/" & fileName1
+            PlaceHolder1.Visible = True
+        End If
+    End Sub
+
 End Class
