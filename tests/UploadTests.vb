@@ -41,4 +41,17 @@ Public Class UploadTests
         AccountTests.CreateAccount(Site, "gbenga").Post("UploadStyle.aspx", "PictTitle", "No picture", "Submit", "Upload")
         Assert.Equal(before, Site.Sql("SELECT COUNT(*) FROM UsersUpload")(0))
     End Sub
+
+    <Fact>
+    Public Sub ViewSingleUserPicShowsTheUploadAndItsUploader()
+        Dim visitor As Browser = AccountTests.CreateAccount(Site, "jide")
+        ProfileTests.SaveProfile(visitor, "Jide", "Oyo Threads", "@jide.gif")
+        Dim id As String = Upload(Site, visitor, "Oyo gele")
+        Dim page As String = visitor.Get("ViewSingleUserPic.aspx?ID=" & id)
+        Assert.Contains("<img src='" & Site.Sql("SELECT ProfileImage FROM UsersUpload WHERE ID = ?", id)(0) & "'", page)
+        Assert.Contains("<td>Gele</td>", page)
+        Assert.Contains("<td>Igbo</td>", page)
+        Assert.Contains("<td>jide</td>", page)
+        Assert.Contains("<td>Oyo Threads</td>", page)
+    End Sub
 End Class
