@@ -26,3 +26,4 @@ CREATE TABLE Profiles (
     ID INTEGER PRIMARY KEY AUTOINCREMENT, FirstName TEXT, LastName TEXT, Gender TEXT,
     CompanyName TEXT, Location TEXT, ProfileImage TEXT, UserName TEXT
 );
+CREATE TABLE Products (ID INTEGER PRIMARY KEY AUTOINCREMENT, ProductName TEXT, Description TEXT, Price NUMERIC);
