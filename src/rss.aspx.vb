@@ -18,21 +18,23 @@ Public Class rss
         feed.Links.Add(SyndicationLink.CreateSelfLink(New Uri(okURL("StyleDetails.aspx"))))
         feed.Language = "en-us"
 
-        Dim oleDbConnect As New OleDbConnection(ConfigurationManager.ConnectionStrings("ConnectionString").ConnectionString)
-        oleDbConnect.Open()
-        Dim sqlQuery As String
-        ' Newest first by highest ID; at most ten items, fewer if the table holds fewer rows.
-        sqlQuery = "SELECT TOP 10 * from UsersUpload ORDER BY [ID] DESC"
-        Dim oleQueryCmd As New OleDbCommand(sqlQuery, oleDbConnect)
-        Dim reader As OleDbDataReader = oleQueryCmd.ExecuteReader()
-        Dim items As New List(Of SyndicationItem)()
-        While reader.Read()
-            Dim item As New SyndicationItem()
-            item.Title = mkRssTxt(reader.Item("PicTitle"))
-            item.Summary = mkRssTxt(reader.Item("Description"))
-            items.Add(item)
-        End While
-        feed.Items = items
+        Using oleDbConnect As New OleDbConnection(ConfigurationManager.ConnectionStrings("ConnectionString").ConnectionString)
+            oleDbConnect.Open()
+            Dim sqlQuery As String
+            ' Newest first by highest ID; at most ten items, fewer if the table holds fewer rows.
+            sqlQuery = "SELECT TOP 10 * from UsersUpload ORDER BY [ID] DESC"
+            Dim oleQueryCmd As New OleDbCommand(sqlQuery, oleDbConnect)
+            Using reader As OleDbDataReader = oleQueryCmd.ExecuteReader()
+                Dim items As New List(Of SyndicationItem)()
+                While reader.Read()
+                    Dim item As New SyndicationItem()
+                    item.Title = mkRssTxt(reader.Item("PicTitle"))
+                    item.Summary = mkRssTxt(reader.Item("Description"))
+                    items.Add(item)
+                End While
+                feed.Items = items
+            End Using
+        End Using
         ' Close flushes the buffered XML to the response; without it the feed can arrive cut
         ' short.
         Dim writer As XmlWriter = XmlWriter.Create(Response.OutputStream)

@@ -8,7 +8,11 @@ Imports System.Text.RegularExpressions
 Namespace Global.System.Data.OleDb
 
     Public Class OleDbConnection
+        Implements IDisposable
         Friend ReadOnly Inner As DbConnection
+        ' SQLite keeps the file open while a command holds prepared statements, so Close disposes
+        ' the commands made on this connection, as OleDb frees them when its connection closes.
+        Friend ReadOnly Commands As New List(Of DbCommand)
 
         Public Sub New(ByVal connectionString As String)
             Inner = DbProviderFactories.GetFactory("Mono.Data.Sqlite").CreateConnection()
@@ -20,7 +24,15 @@ Namespace Global.System.Data.OleDb
         End Sub
 
         Public Sub Close()
+            For Each command As DbCommand In Commands
+                command.Dispose()
+            Next
+            Commands.Clear()
             Inner.Close()
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Close()
         End Sub
     End Class
 
@@ -29,6 +41,7 @@ Namespace Global.System.Data.OleDb
 
         Public Sub New(ByVal sql As String, ByVal connection As OleDbConnection)
             Inner = connection.Inner.CreateCommand()
+            connection.Commands.Add(Inner)
             ' Jet's "SELECT TOP n ..." is SQLite's "SELECT ... LIMIT n".
             Inner.CommandText = Regex.Replace(sql, "^\s*SELECT\s+TOP\s+(\d+)\s+(.*)$", "SELECT $2 LIMIT $1",
                                               RegexOptions.IgnoreCase Or RegexOptions.Singleline)
@@ -63,6 +76,7 @@ Namespace Global.System.Data.OleDb
     End Class
 
     Public Class OleDbDataReader
+        Implements IDisposable
         Private ReadOnly Inner As DbDataReader
 
         Friend Sub New(ByVal reader As DbDataReader)
@@ -78,6 +92,10 @@ Namespace Global.System.Data.OleDb
                 Return Inner(name)
             End Get
         End Property
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Inner.Dispose()
+        End Sub
     End Class
 
 End Namespace
