@@ -5,6 +5,9 @@ Imports System.IO
 Partial Public Class UploadStyle
     Inherits System.Web.UI.Page
 
+    ' Files served from UsersStyles/ must be pictures; any other extension could be run as a page.
+    Friend Shared ReadOnly PictureExtensions As String() = {".jpg", ".jpeg", ".png", ".gif", ".bmp"}
+
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
         If Me.Page.User.Identity.IsAuthenticated = False Then
@@ -28,6 +31,9 @@ Partial Public Class UploadStyle
             If Not fullPath.StartsWith(path, StringComparison.OrdinalIgnoreCase) Then
                 Throw New System.Web.HttpException(400, "Invalid file name.")
             End If
+            If Array.IndexOf(PictureExtensions, System.IO.Path.GetExtension(fileName1).ToLowerInvariant()) < 0 Then
+                Throw New System.Web.HttpException(400, "Only picture files can be uploaded.")
+            End If
             ImageUpload.SaveAs(fullPath)
             'This code is adding filename1 to database
 
@@ -50,8 +56,11 @@ Partial Public Class UploadStyle
 
 
             myConnection1.Open()
-            myCommand1.ExecuteNonQuery()
-            myConnection1.Close()
+            Try
+                myCommand1.ExecuteNonQuery()
+            Finally
+                myConnection1.Close()
+            End Try
             Response.Redirect("StyleDetails.aspx")
 
         End If

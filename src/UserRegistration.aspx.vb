@@ -10,6 +10,9 @@ Partial Public Class WebForm4
     Protected Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
         If PictureUpload.HasFile Then
             Dim fileName1 As String = Guid.NewGuid().ToString("N") & "_" & System.IO.Path.GetFileName(PictureUpload.FileName)
+            If Array.IndexOf(UploadStyle.PictureExtensions, System.IO.Path.GetExtension(fileName1).ToLowerInvariant()) < 0 Then
+                Throw New System.Web.HttpException(400, "Only picture files can be uploaded.")
+            End If
             PictureUpload.SaveAs(System.IO.Path.Combine(Request.MapPath("."), "UsersStyles", fileName1))
 
             Dim myConnection1 As New OleDbConnection(System.Configuration.ConfigurationManager.ConnectionStrings("mobilestandardsdb").ConnectionString)
@@ -23,8 +26,11 @@ Partial Public Class WebForm4
             myCommand1.Parameters.AddWithValue("@ProfileImage", "UsersStyles/" & fileName1)
             myCommand1.Parameters.AddWithValue("@UserName", User.Identity.Name)
             myConnection1.Open()
-            myCommand1.ExecuteNonQuery()
-            myConnection1.Close()
+            Try
+                myCommand1.ExecuteNonQuery()
+            Finally
+                myConnection1.Close()
+            End Try
 
             Image1.ImageUrl = "UsersStyles/" & fileName1
             PlaceHolder1.Visible = True

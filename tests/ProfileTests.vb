@@ -25,8 +25,10 @@ Public Class ProfileTests
     End Sub
 
     <Fact>
-    Public Sub ProfileWithoutAPictureIsNotSaved()
-        SaveProfile(AccountTests.CreateAccount(Site, "ifeoma"), "Ifeoma", "Aba Weavers", "")
+    Public Sub ProfileWithoutAPictureOrWithAnotherFileIsNotSaved()
+        Dim visitor As Browser = AccountTests.CreateAccount(Site, "ifeoma")
+        SaveProfile(visitor, "Ifeoma", "Aba Weavers", "")
+        Assert.Throws(Of Net.Http.HttpRequestException)(Function() SaveProfile(visitor, "Ifeoma", "Aba Weavers", "@notes.txt"))
         Assert.Empty(Site.Sql("SELECT ID FROM Profiles WHERE UserName = 'ifeoma'"))
     End Sub
 End Class

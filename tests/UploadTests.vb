@@ -10,9 +10,9 @@ Public Class UploadTests
     End Sub
 
     ''' <summary>Uploads a picture through UploadStyle.aspx as the given visitor; returns the new row's ID.</summary>
-    Friend Shared Function Upload(ByVal site As SiteFixture, ByVal visitor As Browser, ByVal title As String) As String
+    Friend Shared Function Upload(ByVal site As SiteFixture, ByVal visitor As Browser, ByVal title As String, Optional ByVal picture As String = "@style.gif") As String
         visitor.Post("UploadStyle.aspx", "CategoryDrop", "Wedding", "StyleDrop", "Gele", "GenderDrop", "Female", "EthnicDrop", "Igbo",
-                     "PictTitle", title, "Discription", "Blue lace", "ImageUpload", "@style.gif", "Submit", "Upload")
+                     "PictTitle", title, "Discription", "Blue lace", "ImageUpload", picture, "Submit", "Upload")
         Return site.Sql("SELECT MAX(ID) FROM UsersUpload")(0)
     End Function
 
@@ -32,14 +32,17 @@ Public Class UploadTests
     End Sub
 
     <Fact>
-    Public Sub AnonymousVisitorsAndPostsWithoutAFileSaveNothing()
+    Public Sub AnonymousVisitorsPostsWithoutAFileAndOtherFilesSaveNothing()
         Dim anonymous As String = New Browser(Site.BaseUrl).Get("UploadStyle.aspx")
         Assert.Contains("<a href='Login.aspx'>Login</a>", anonymous)
         Assert.DoesNotContain("<form", anonymous)
 
         Dim before As String = Site.Sql("SELECT COUNT(*) FROM UsersUpload")(0)
-        AccountTests.CreateAccount(Site, "gbenga").Post("UploadStyle.aspx", "PictTitle", "No picture", "Submit", "Upload")
+        Dim visitor As Browser = AccountTests.CreateAccount(Site, "gbenga")
+        visitor.Post("UploadStyle.aspx", "PictTitle", "No picture", "Submit", "Upload")
+        Assert.Throws(Of Net.Http.HttpRequestException)(Function() Upload(Site, visitor, "Notes", "@notes.txt"))
         Assert.Equal(before, Site.Sql("SELECT COUNT(*) FROM UsersUpload")(0))
+        Assert.Empty(Directory.GetFiles(Path.Combine(Site.Site, "UsersStyles"), "*notes.txt"))
     End Sub
 
     <Fact>
