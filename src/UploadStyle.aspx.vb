@@ -16,7 +16,6 @@ Partial Public Class UploadStyle
             Response.End()
         End If
         TodayDate.Text = DateTime.Now.ToString()
-        Dim PicTitleDB As String = PictTitle.Text
 
 
         Dim fileName1 As String
