@@ -14,8 +14,8 @@ Public Class rss
         Dim feed As New SyndicationFeed()
         feed.Title = SyndicationContent.CreatePlaintextContent("Nigerian Traditional Styles")
         feed.Description = SyndicationContent.CreatePlaintextContent("The 10 Most recent Styles added to NaijaTradStyles website")
-        ' New Uri rejects a relative path, so okURL prefixes scheme, host and port.
-        feed.Links.Add(SyndicationLink.CreateSelfLink(New Uri(okURL("StyleDetails.aspx"))))
+        ' New Uri rejects a relative path, so absoluteURL prefixes scheme, host and port.
+        feed.Links.Add(SyndicationLink.CreateSelfLink(New Uri(absoluteURL("StyleDetails.aspx"))))
         feed.Language = "en-us"
 
         Using oleDbConnect As New OleDbConnection(ConfigurationManager.ConnectionStrings("ConnectionString").ConnectionString)
@@ -47,7 +47,7 @@ Public Class rss
         Return SyndicationContent.CreatePlaintextContent(somestring)
     End Function
 
-    Private Function okURL(ByVal urlstr As String)
+    Private Function absoluteURL(ByVal urlstr As String)
         Return Request.Url.GetLeftPart(UriPartial.Authority) + ResolveUrl(urlstr)
     End Function
 End Class
